@@ -185,7 +185,7 @@ Start1:
                 GoTo Start1
             Case 3
                 '------test for where the app exe is located
-                sAppDataPath = Application.StartupPath
+                sAppDataPath = Application.StartupPath & "\"
                 GoTo Start1
             Case 4
                 sAppDataPath = "c:\"
