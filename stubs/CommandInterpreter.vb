@@ -8,7 +8,7 @@ Public Module CommandInterpreter
     Public Function Shell(ByVal PathName As String, Optional ByVal Style As AppWinStyle = AppWinStyle.MinimizedFocus, Optional ByVal Wait As Boolean = False, Optional ByVal Timeout As Integer = -1) As Integer
         Dim Start As New ProcessStartInfo("/bin/sh") With {.UseShellExecute = False, .RedirectStandardInput = True}
         Start.EnvironmentVariables("PATH") = IO.Path.GetDirectoryName(GetType(CommandInterpreter).Assembly.Location) & ":" & Start.EnvironmentVariables("PATH")
-        Dim Batch As Process = Process.Start(Start)
+        Dim Batch As Diagnostics.Process = Diagnostics.Process.Start(Start)
         For Each sLine As String In IO.File.ReadAllLines(PathName.Trim(""""c))
             '-----a drive-letter line ("c:") has no meaning here
             If Not Regex.IsMatch(sLine, "^\s*[A-Za-z]:\s*$") Then

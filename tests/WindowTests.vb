@@ -115,4 +115,36 @@ Public Class WindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ProfileRequestSavesTheAutoConfigurationAsProfileOne()
+        Dim sThisIP As String = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.First(Function(n) n.GetIPProperties.GatewayAddresses.Count > 0).GetIPProperties.UnicastAddresses.First(Function(a) a.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork).Address.ToString
+        Dim sFolder As String = Profiles()
+        Using PB As CFGetc = Window.Open(sFolder)
+            PB.GetProfileName = True
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(PB, {EventArgs.Empty})
+            Dim Tabs As TabControl = Box(PB, "TabControl1")
+            Assert.Equal(7, Tabs.SelectedIndex)
+            Box(PB, "TextBox49").Text = "Lab"
+            CType(Box(PB, "Button8"), Button).PerformClick()
+            Window.PumpUntil(Function() PB.ChangedUseFlag, 30)
+        End Using
+        Dim CPB As Class_PingBats = Saved(sFolder)
+        Assert.Equal({"This IP", sThisIP, "Lab"}, {CPB.sTitles(1), CPB.sPip(1), CPB.sCfgNames(0)})
+    End Sub
+
+    <Fact>
+    Public Sub AboutLinkHandsThePageToTheBrowser()
+        Dim sFolder As String = Window.DataFolder()
+        IO.File.WriteAllText(sFolder & "browser", "#!/bin/sh" & vbLf & "echo ""$1"" > """ & sFolder & "opened""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & sFolder & "browser").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", sFolder & "browser")
+        Using PB As CFGetc = Window.Open(sFolder)
+            Dim Link As LinkLabel = Box(PB, "LinkLabel1")
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Link, {New LinkLabelLinkClickedEventArgs(Link.Links(0), MouseButtons.Left)})
+            Window.PumpUntil(Function() IO.File.Exists(sFolder & "opened"), 10)
+            Assert.Equal("http://www.obdania.example/PingBats", IO.File.ReadAllText(sFolder & "opened").Trim)
+            Assert.True(PB.Visible)
+        End Using
+    End Sub
+
 End Class
