@@ -1,6 +1,3 @@
-Imports System.Net.NetworkInformation
-Imports System.Net.Sockets
-
 Public Class AutoConfigureTests
 
     ''' <summary>
@@ -18,14 +15,12 @@ Public Class AutoConfigureTests
 
     <Fact>
     Public Sub AutoConfigureFillsTheRowsFromThisMachine()
-        Dim Nic As NetworkInterface = NetworkInterface.GetAllNetworkInterfaces.First(Function(n) n.GetIPProperties.GatewayAddresses.Count > 0)
-        Dim sThisIP As String = Nic.GetIPProperties.UnicastAddresses.First(Function(a) a.Address.AddressFamily = AddressFamily.InterNetwork).Address.ToString
         Using PB As CFGetc = Window.Open(Window.DataFolder())
             Window.Click(PB, "Button1")
             Window.PumpUntil(Function() PB.ThisMachineName <> "HOST1", 30)
             Assert.Equal(LCase(Net.Dns.GetHostName), PB.ThisMachineName)
-            Assert.Equal(sThisIP, Address(PB, 1))
-            Assert.Equal(Nic.GetIPProperties.GatewayAddresses(0).Address.ToString, Address(PB, 2))
+            Assert.Equal(ThisIP, Address(PB, 1))
+            Assert.Equal(GatewayAdapter.GatewayAddresses(0).Address.ToString, Address(PB, 2))
         End Using
     End Sub
 
@@ -75,7 +70,7 @@ Public Class AutoConfigureTests
         Using PB As CFGetc = Window.Open(Window.DataFolder())
             Dim Tabs As TabControl = Box(PB, "TabControl1")
             Tabs.SelectedIndex = 6
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tabs, {EventArgs.Empty})
+            Window.Raise(Tabs, "OnClick", EventArgs.Empty)
             Window.PumpUntil(Function() Box(PB, "TextBox48").Text <> "", 30)
             Assert.Contains("Host Name . . . . . . . . . . . . : " & Net.Dns.GetHostName, Box(PB, "TextBox48").Text)
         End Using

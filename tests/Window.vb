@@ -50,6 +50,24 @@ Friend Module Window
         Btn.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Raises the control's event through its protected On method, as Windows would.
+    ''' </summary>
+    Friend Sub Raise(ByVal Target As Control, ByVal sOnEvent As String, ByVal Args As EventArgs)
+        Target.GetType.GetMethod(sOnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
+
+    ''' <summary>
+    ''' The settings of this machine's adapter that has a default gateway.
+    ''' </summary>
+    Friend Function GatewayAdapter() As Net.NetworkInformation.IPInterfaceProperties
+        Return Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.First(Function(n) n.GetIPProperties.GatewayAddresses.Count > 0).GetIPProperties
+    End Function
+
+    Friend Function ThisIP() As String
+        Return GatewayAdapter.UnicastAddresses.First(Function(a) a.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork).Address.ToString
+    End Function
+
     Friend Sub PumpUntil(ByVal Done As Func(Of Boolean), ByVal nSeconds As Integer)
         Dim Until As Date = Now.AddSeconds(nSeconds)
         Do Until Done() Or Now > Until

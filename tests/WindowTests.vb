@@ -117,11 +117,10 @@ Public Class WindowTests
 
     <Fact>
     Public Sub ProfileRequestSavesTheAutoConfigurationAsProfileOne()
-        Dim sThisIP As String = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces.First(Function(n) n.GetIPProperties.GatewayAddresses.Count > 0).GetIPProperties.UnicastAddresses.First(Function(a) a.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork).Address.ToString
         Dim sFolder As String = Profiles()
         Using PB As CFGetc = Window.Open(sFolder)
             PB.GetProfileName = True
-            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(PB, {EventArgs.Empty})
+            Window.Raise(PB, "OnActivated", EventArgs.Empty)
             Dim Tabs As TabControl = Box(PB, "TabControl1")
             Assert.Equal(7, Tabs.SelectedIndex)
             Box(PB, "TextBox49").Text = "Lab"
@@ -129,7 +128,7 @@ Public Class WindowTests
             Window.PumpUntil(Function() PB.ChangedUseFlag, 30)
         End Using
         Dim CPB As Class_PingBats = Saved(sFolder)
-        Assert.Equal({"This IP", sThisIP, "Lab"}, {CPB.sTitles(1), CPB.sPip(1), CPB.sCfgNames(0)})
+        Assert.Equal({"This IP", ThisIP, "Lab"}, {CPB.sTitles(1), CPB.sPip(1), CPB.sCfgNames(0)})
     End Sub
 
     <Fact>
@@ -140,7 +139,7 @@ Public Class WindowTests
         Environment.SetEnvironmentVariable("BROWSER", sFolder & "browser")
         Using PB As CFGetc = Window.Open(sFolder)
             Dim Link As LinkLabel = Box(PB, "LinkLabel1")
-            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Link, {New LinkLabelLinkClickedEventArgs(Link.Links(0), MouseButtons.Left)})
+            Window.Raise(Link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Link.Links(0), MouseButtons.Left))
             Window.PumpUntil(Function() IO.File.Exists(sFolder & "opened"), 10)
             Assert.Equal("http://www.obdania.example/PingBats", IO.File.ReadAllText(sFolder & "opened").Trim)
             Assert.True(PB.Visible)
