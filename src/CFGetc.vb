@@ -385,7 +385,7 @@ Public Class CFGetc
                     End If
 
                     ' Secondary DNS
-                    If Mid(TextBox26.Text, 2, 3) <> "DNS" Then
+                    If Mid(TextBox26.Text, 1, 3) <> "DNS" Then
                         If sDNSserver2 = "" Then
                             nStart = InStr(sMsg, "dns servers", CompareMethod.Binary) ' if 1st 11 chars "DNS Servers" then is nameservers address(es)
                             If nStart > 0 Then
@@ -1059,8 +1059,8 @@ Click2ACE: ' NO 3RD pass of this info needed
         Me.Cursor = Cursors.WaitCursor ' with hour glass
         Dim sHost As String = Trim(TextBox52.Text) ' name to look up
         ' The host goes unquoted into a batch line, so only letters, digits, dot, underscore,
-        ' colon and hyphen are accepted. An empty entry also matches, because of the *.
-        If Not System.Text.RegularExpressions.Regex.IsMatch(sHost, "^[A-Za-z0-9._:-]*$") Then
+        ' colon and hyphen are accepted, and at least one of them.
+        If Not System.Text.RegularExpressions.Regex.IsMatch(sHost, "^[A-Za-z0-9._:-]+$") Then
             Me.Cursor = Cursors.Default
             MsgBox("Enter a host name or IP address only, e.g., www.xyz.com", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text)
             Exit Sub

@@ -282,9 +282,10 @@ Public Class Class_PingBats
                 ' Worked example: for "<RT>abc</RT>", i is 4, p is "RT", the rest is "abc</RT>", k
                 ' is 5, and sA is "/RT". The closing tag is therefore cut off, leaving "abc".
                 i = InStr(sL, ">")
-                If i < 0 And (sCurTag = "" Or sCurTag Is Nothing) Then
+                If i < 1 And (sCurTag = "" Or sCurTag Is Nothing) Then
                     'Corrupt config file
                     MsgBox("CAUTION: your config file is corrupt at line:" & vbCrLf & t, MsgBoxStyle.Critical, "OBDANIA®--Job-1 (1319)")
+                    Exit Sub
                 End If
                 p = Mid(sL, 2, i - 2)
                 j = Len(p)

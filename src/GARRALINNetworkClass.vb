@@ -30,6 +30,8 @@ Public Class GARRALINNetworkClass
         '----get the NIC's 1st
         Dim nics() As System.Net.NetworkInformation.NetworkInterface = _
             System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+        nNICcounter = 0
+        ReDim sNICS(nics.Length, 10)
 
         '-----loop thru the NIC's
         '-----discover Ip addresses and names and such for the NIC's
