@@ -502,7 +502,6 @@ Click2ACE: ' NO 3RD pass of this info needed
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click ' Save this in PBWork.cfg
         Dim nTemp As Short = 0
-        Dim sMachine = sThisMachineName ' save this name
         CPB = New Class_PingBats
         CPB.SetDataPath = sOurDataPath ' set path
         CPB.ReadConfiguration("PBWork.cfg") ' read in array 1
@@ -799,8 +798,6 @@ Click2ACE: ' NO 3RD pass of this info needed
         ' + "ipconfig /all > pingbats.data"  ' put the out output into the file
         ' + "Exit" ' end the batch
         ' REF: http://www.microsoft.com/technet/archive/winntas/software/tcpip/ipconfigioutput.mspx?mfr=true
-        Dim sTempheader As String = ""
-
         Try
             FileClose(1) ' make certain 1 is closed
             FileOpen(1, sOurDataPath & "pingbats.bat", OpenMode.Output, OpenAccess.Write)  ' pingbats.bat
@@ -835,7 +832,6 @@ Click2ACE: ' NO 3RD pass of this info needed
     ''' </summary>
     Private Sub TabControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.Click
         ' handles when we select a different screen via th screen tabs
-        Dim sTemp As String = ""
         Dim nTemp As Short
         nTemp = TabControl1.SelectedIndex ' get the selected index
 

@@ -245,11 +245,9 @@ Public Class Class_PingBats
         Dim i As Short = 0
         Dim j As Short = 0
         Dim k As Short = 0
-        Dim w As String
         Dim t As String = sL
         Dim sT As String = Nothing
         Dim sA As String
-        Dim sB As String
         Dim p As String
 
         IHSSEC = New IHSsecurityClass
@@ -305,7 +303,6 @@ Public Class Class_PingBats
                 If sA = "/" & p Then
                     sCurTag = ""
                     sL = Mid(sL, 1, Len(sL) - k)
-                    sB = sL
                 End If
             End If
 
@@ -313,8 +310,7 @@ A:
             If sL = "" Then
                 Exit Sub
             End If
-            w = p
-            Select Case w
+            Select Case p
                 Case "RT"
                     t = IHSSEC.Decrypt(sL, sHerePwd)
                     ' A Decrypt result of "ERR" counts as failure, and the field keeps its earlier

@@ -50,10 +50,8 @@ Public Class GARRALINEnvironmentClass
     End Property
 
     Private Function GetSysRoot() As String
-        Dim TempStr As String
         Dim n As Short
 
-        TempStr = System.Environment.SystemDirectory
         n = InStr(System.Environment.SystemDirectory, "\") + 1
         n = InStr(n, System.Environment.SystemDirectory, "\")
         Return Mid$(System.Environment.SystemDirectory, 1, n - 1)
@@ -190,8 +188,6 @@ Public Class GARRALINEnvironmentClass
     Public Function DriveUseProgressBar(ByRef PBar As System.Windows.Forms.ProgressBar, ByRef LabPBar As Label, ByRef EP As ErrorProvider) As Boolean
 
         Dim Percent As Object
-        Dim RoundNumber As Object
-        Dim InfoText As String = ""
 
         Try
 
@@ -201,8 +197,7 @@ Public Class GARRALINEnvironmentClass
             PBar.ForeColor = Drawing.Color.Green
             PBar.BackColor = Drawing.Color.LightGreen
 
-            RoundNumber = CInt(100 - (lDriveAvailFreeSpace / lDriveTotalSpace * 100))
-            Percent = RoundNumber
+            Percent = CInt(100 - (lDriveAvailFreeSpace / lDriveTotalSpace * 100))
             If (Percent > 90) Then
                 If (sDriveFormat <> "CDFS") Then
                     PBar.ForeColor = Drawing.Color.Red
@@ -211,8 +206,7 @@ Public Class GARRALINEnvironmentClass
             End If
 
             PBar.Value = CInt(Percent)
-            InfoText = GetDriveTypeFriendly
-            LabPBar.Text = sGetInfoOnDrive & "-" & InfoText & "-" & _
+            LabPBar.Text = sGetInfoOnDrive & "-" & GetDriveTypeFriendly & "-" & _
                 FormatSpaceFriendly(lDriveTotalSpace) & _
                 " with " & FormatSpaceFriendly(lDriveAvailFreeSpace) & " free" & _
                 " (" & (100 - Percent).ToString & "% free)"

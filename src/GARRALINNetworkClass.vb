@@ -52,7 +52,6 @@ Public Class GARRALINNetworkClass
             sNICS(nNICcounter, 7) = ""
             For Each AddrList As System.Net.NetworkInformation.GatewayIPAddressInformation In Nic.GetIPProperties().GatewayAddresses
                 nStartGateway = nStartGateway + 1
-                Dim sTempGate As String = AddrList.Address.ToString
                 sNICS(nNICcounter, nStartGateway) = AddrList.Address.ToString
             Next
 

@@ -97,8 +97,7 @@ Public Class GetAppDataPath
 
         '------if xp original is boot drive\Documents and Settings\username
         '------if vista original is boot drive\users\username
-        Dim sOS As String = sSystemOS
-        n1 = InStr(sOS, "nt 6")
+        n1 = InStr(sSystemOS, "nt 6")
         If (n1 > 0) Then
             sAppDataPath = sSystemDrive & "users\"
             sUsersDir = sAppDataPath
@@ -112,10 +111,10 @@ Public Class GetAppDataPath
             '-----microsoft windows nt 5.2.3790 = srv2k3
             '-----microsoft windows nt 6.0.6000 = vista
             '--------assume xp
-            n1 = InStr(sOS, "nt 5.")
+            n1 = InStr(sSystemOS, "nt 5.")
             If (n1 > 0) Then
                 n = n1 + 5
-                nDestVer = Val(Mid$(sOS, n, 1))
+                nDestVer = Val(Mid$(sSystemOS, n, 1))
                 If (nDestVer >= 2) Then
                     bVista = False
                     bXP = False
