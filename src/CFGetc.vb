@@ -438,7 +438,7 @@ Click2ACE: ' NO 3RD pass of this info needed
         Catch Exc As Exception
             ' The file may still be open after an error; the next FileClose(1) releases it.
             Me.Cursor = Cursors.Default
-            MsgBox("Auto configuration failed", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text + " (1816)")
+            MsgBox("Auto configuration failed", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text + " (1816)")
             Exit Sub
 
         End Try
@@ -486,7 +486,7 @@ Click2ACE: ' NO 3RD pass of this info needed
                 sTest = Mid(sIncoming, 1, 2) ' verify these values, can get others besides 'fe80::'
                 ' The test is case-sensitive. Text starting "ff" or "fe" is cleared silently; any
                 ' other text without a dot shows a message first.
-                If sTest <> "ff" And sTest <> "fe" Then MsgBox("Improper address cannot be parsed: " & sIncoming, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text + " ERROR (251)")
+                If sTest <> "ff" And sTest <> "fe" Then MsgBox("Improper address cannot be parsed: " & sIncoming, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text + " ERROR (251)")
                 T1.Text = ""
                 T2.Text = ""
                 T3.Text = ""
@@ -802,7 +802,7 @@ Click2ACE: ' NO 3RD pass of this info needed
             FileClose(1) ' make certain 1 is closed
             FileOpen(1, sOurDataPath & "pingbats.bat", OpenMode.Output, OpenAccess.Write)  ' pingbats.bat
         Catch Exc As Exception
-            MsgBox("Unable to write necessary file " & sOurDataPath & "pingbats.bat" & ControlChars.CrLf & Err.Description, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text + " (557)")
+            MsgBox("Unable to write necessary file " & sOurDataPath & "pingbats.bat" & ControlChars.CrLf & Err.Description, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text + " (557)")
             Exit Sub
         End Try
 
@@ -820,7 +820,7 @@ Click2ACE: ' NO 3RD pass of this info needed
             ' before reading the output.
             Shell("""" & sOurDataPath & "pingbats.bat" & """", AppWinStyle.Hide, False) ' go execute the bat file
         Catch Exc As Exception
-            MsgBox("Auto configuration failed " & Err.Description & ControlChars.CrLf & sOurDataPath & "pingbats.bat", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text + " (1777)")
+            MsgBox("Auto configuration failed " & Err.Description & ControlChars.CrLf & sOurDataPath & "pingbats.bat", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text + " (1777)")
         End Try
 
     End Sub
@@ -988,7 +988,7 @@ Click2ACE: ' NO 3RD pass of this info needed
             FileOpen(7, Application.StartupPath & "/" & sInputFile, OpenMode.Input, OpenAccess.Read) ' try to open the file to input
         Catch Exc As Exception ' file not available?
             MsgBox("Unable to locate file " + Application.StartupPath & "/" + sInputFile + "--reinstall the software or call for tech support as appropriate to your situation.", _
-                CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "OBDANIA® PingBats Error (740)")
+                MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "OBDANIA® PingBats Error (740)")
             Exit Sub
         End Try
 
@@ -1058,14 +1058,14 @@ Click2ACE: ' NO 3RD pass of this info needed
         ' colon and hyphen are accepted, and at least one of them.
         If Not System.Text.RegularExpressions.Regex.IsMatch(sHost, "^[A-Za-z0-9._:-]+$") Then
             Me.Cursor = Cursors.Default
-            MsgBox("Enter a host name or IP address only, e.g., www.xyz.com", CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text)
+            MsgBox("Enter a host name or IP address only, e.g., www.xyz.com", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text)
             Exit Sub
         End If
         Try
             FileClose(1) ' make certain 1 is closed
             FileOpen(1, sOurDataPath + "pingbats.bat", OpenMode.Output, OpenAccess.Write) ' open it for batch file output--set it and forget it
         Catch Exc As Exception
-            MsgBox("Unable to write necessary file " & sOurDataPath & "pingbats.bat" & ControlChars.CrLf & Err.Description, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text + " (557)")
+            MsgBox("Unable to write necessary file " & sOurDataPath & "pingbats.bat" & ControlChars.CrLf & Err.Description, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text + " (557)")
             Me.Cursor = Cursors.Default
             Exit Sub
         End Try
@@ -1084,7 +1084,7 @@ Click2ACE: ' NO 3RD pass of this info needed
         Try ' this may fail---if does, generate error
             Shell("""" & sOurDataPath & "pingbats.bat" & """", AppWinStyle.Hide, False) ' go execute the bat file
         Catch Exc As Exception
-            MsgBox("Auto configuration failed " + Err.Description, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), Text + " (1777)")
+            MsgBox("Auto configuration failed " + Err.Description, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, Text + " (1777)")
             Me.Cursor = Cursors.Default
         End Try
 
@@ -1105,7 +1105,7 @@ Click2ACE: ' NO 3RD pass of this info needed
             Loop
             FileClose(1) ' close the file
         Catch Exc As Exception
-            MsgBox("Sorry--this did not work. " & Err.Description, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "PingBats ERROR 991")
+            MsgBox("Sorry--this did not work. " & Err.Description, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, "PingBats ERROR 991")
         End Try
         Me.Cursor = Cursors.Default
     End Sub
