@@ -156,7 +156,7 @@ Public Class Class_PingBats
     Public Sub ReadConfiguration(ByVal sFilePath As String)
 
         Dim i As Short = 0
-        Dim iclearholder As Short = 0
+        Dim iFirstRunAnswer As Short = 0
         Dim bReadingTitleLines As Boolean = False
         Dim bReadingIPs As Boolean = False
         Dim bReadingNames As Boolean = False
@@ -172,11 +172,10 @@ Public Class Class_PingBats
                 'This could be a bitch.  Maybe we should just try to load and
                 'if we don't, we only get the normal first-run reg message--
                 'used to ask the user first and ask for change from that.
-                iclearholder = MsgBox("Is this the first time you've run PingBats?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "PingBats (91)")
+                iFirstRunAnswer = MsgBox("Is this the first time you've run PingBats?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "PingBats (91)")
             Else : Exit Sub
             End If
-            ' 6 is the Yes result of MsgBox.
-            If iclearholder = 6 Then
+            If iFirstRunAnswer = MsgBoxResult.Yes Then
                 'First Run
                 bFirstRunEver = True
                 Exit Sub
