@@ -224,19 +224,19 @@ Public Class GARRALINEnvironmentClass
     Public ReadOnly Property GetDriveTypeFriendly() As String
         Get
             Select Case nDriveType
-                Case 0
+                Case System.IO.DriveType.Unknown
                     Return "Unknown"
-                Case 1
+                Case System.IO.DriveType.NoRootDirectory
                     Return "No volume mounted???"
-                Case 2
+                Case System.IO.DriveType.Removable
                     Return "Removable Drive"
-                Case 3
+                Case System.IO.DriveType.Fixed
                     Return "Fixed Drive"
-                Case 4
+                Case System.IO.DriveType.Network
                     Return "Network Drive"
-                Case 5
+                Case System.IO.DriveType.CDRom
                     Return "CD/DVD Drive"
-                Case 6
+                Case System.IO.DriveType.Ram
                     Return "Ramdisk"
                 Case Else
                     Return "Unknown"
