@@ -1110,7 +1110,7 @@ Click2ACE: ' NO 3RD pass of this info needed
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub CFGetc_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' place the form here
         Me.Width = 463
         Me.Height = 490
